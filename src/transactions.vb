@@ -1,0 +1,38 @@
+Public Class transactions
+
+    Private Shared CARDS As String = Configuration.ConfigurationManager.AppSettings("CARDS")
+
+    Public Shared Function parse_card(ByVal acc As String) As String
+
+        Dim temp As String = ""
+        Dim c As Int32 = 0
+        Dim card As Char
+
+        Try
+            For c = 0 To acc.Length - 1
+                card = Mid(acc, c + 1, 1)
+                ' Keeps only digits, at most CARDS of them: ";1234=56?" with CARDS 6 gives
+                ' "123456".
+                If Char.IsDigit(card) AndAlso (temp.Length < CARDS) Then
+                    temp &= card
+                End If
+            Next
+        Catch ex As Exception
+            MessageBox.Show("Error parsing the card track.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+
+        Return temp
+    End Function
+
+    Public Shared Function make_trx_no() As Double
+        ' Output follows the current culture's date format, and calls within one second return the
+        ' same number.
+        Dim uniqueName As String = Date.Now.ToString()
+        uniqueName = uniqueName.Replace("/", "")
+        uniqueName = uniqueName.Replace(":", "")
+        uniqueName = uniqueName.Replace(" ", "")
+        Return Val(uniqueName)
+
+    End Function
+
+End Class
