@@ -332,6 +332,8 @@ Public Class Form1
                 'Change the MdiClient control back color.
                 ctl.BackColor = Color.FromArgb(0, 51, 102)
                 ctl.BackgroundImage = My.Resources.logo
+                ' Under Mono the MdiClient takes the focus that Windows gives the form itself.
+                AddHandler ctl.GotFocus, AddressOf Form1_GotFocus
                 Exit For
             End If
         Next

@@ -1,7 +1,7 @@
 Imports MySql.Data.MySqlClient
 
 Public Class dbase
-    Const conn = "Database=enchanted;Data Source=db.example;User Id=<db-user>;Password=<db-password>"
+    Shared ReadOnly conn As String = System.Configuration.ConfigurationManager.ConnectionStrings("enchanted").ConnectionString
     Public Shared Sub connect()
         Try
             Dim dbcon As New MySqlConnection(conn)
@@ -13,7 +13,15 @@ Public Class dbase
         End Try
 
     End Sub
-    Public Shared Function logininfo(ByVal u As String) As Boolean
+    ''' <summary>
+    ''' Binds the values to @p0, @p1, ... in the order given.
+    ''' </summary>
+    Private Shared Sub add_values(ByVal comm As MySqlCommand, ByVal values() As Object)
+        For i As Integer = 0 To values.Length - 1
+            comm.Parameters.AddWithValue("@p" & i, values(i))
+        Next
+    End Sub
+    Public Shared Function logininfo(ByVal u As String, ByVal ParamArray values() As Object) As Boolean
         Try
             Dim query As String = u
             Dim found As Boolean = False
@@ -21,6 +29,7 @@ Public Class dbase
             conna = New MySqlConnection(conn)
             Dim comma As MySqlCommand
             comma = New MySqlCommand(query, conna)
+            add_values(comma, values)
             conna.Open()
             Dim readeri As MySqlDataReader
             readeri = comma.ExecuteReader
@@ -32,13 +41,14 @@ Public Class dbase
             MessageBox.Show("An error occured while your request being processed.", "Error 205", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Function
-    Public Shared Function ActionRecord(ByVal query As String) As Integer
+    Public Shared Function ActionRecord(ByVal query As String, ByVal ParamArray values() As Object) As Integer
         Try
             Dim affected As Integer = 0
             Dim conna As MySqlConnection
             conna = New MySqlConnection(conn)
             Dim comma As MySqlCommand
             comma = New MySqlCommand(query, conna)
+            add_values(comma, values)
             conna.Open()
             affected = comma.ExecuteNonQuery()
             conna.Close()
@@ -48,9 +58,10 @@ Public Class dbase
         End Try
     End Function
 
-    Public Shared Function retriveDataToDataGrid(ByVal q As String) As DataTable
+    Public Shared Function retriveDataToDataGrid(ByVal q As String, ByVal ParamArray values() As Object) As DataTable
         Dim dbcon As New MySqlConnection(conn)
         Dim da As New MySqlDataAdapter(q, dbcon)
+        add_values(da.SelectCommand, values)
         Dim ds As New DataSet
         Dim dt As New DataTable
         Dim i As Integer = 0
