@@ -151,11 +151,9 @@ Public Class manageoffers
             TextBox4.Text = DataGrid1.Item(DataGrid1.CurrentRowIndex, 4).ToString()
             DateTimePicker1.Value = CDate(DataGrid1.Item(DataGrid1.CurrentRowIndex, 5).ToString())
             DateTimePicker2.Value = CDate(DataGrid1.Item(DataGrid1.CurrentRowIndex, 6).ToString())
-            ' The status is selected only on an exact text match. Otherwise it stays at -1, and
-            ' update_offer refuses to save until a status is picked.
-            If DataGrid1.Item(DataGrid1.CurrentRowIndex, 8).ToString() = "Valid" Then ListBox1.SelectedIndex = 0
-            If DataGrid1.Item(DataGrid1.CurrentRowIndex, 8).ToString() = "Invalid" Then ListBox1.SelectedIndex = 1
-            If DataGrid1.Item(DataGrid1.CurrentRowIndex, 8).ToString() = "Expired" Then ListBox1.SelectedIndex = 2
+            ' The stored status is selected in the list, which holds every status an offer is saved
+            ' with.
+            ListBox1.SelectedIndex = ListBox1.Items.IndexOf(DataGrid1.Item(DataGrid1.CurrentRowIndex, 8).ToString())
         Catch ex As Exception
         End Try
     End Sub
