@@ -50,13 +50,17 @@ Partial Class Form1
         Me.CancelACardToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.FindCardNumberToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CustomerVisitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.EmailAndTextMessageOptinToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.OffersToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AddNewOfferToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CurrentOffersToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.EditOfferToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SeeOffersOnTheWebToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ReportToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.CustomerListToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CustomerStatementToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.DonorsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SupportToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ContactNorbetorLLCToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.UsersManualToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -172,7 +176,7 @@ Partial Class Form1
         '
         'CardProcessToolStripMenuItem
         '
-        Me.CardProcessToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AddANewCardToDatabaseToolStripMenuItem, Me.ActivateACardToolStripMenuItem, Me.ToolStripSeparator1, Me.AddCreditToACardToolStripMenuItem, Me.ChargeACardToolStripMenuItem, Me.ToolStripSeparator3, Me.AddRewardsPointsToolStripMenuItem, Me.ChargePointsFromACardToolStripMenuItem, Me.ToolStripSeparator2, Me.CancelACardToolStripMenuItem, Me.FindCardNumberToolStripMenuItem, Me.CustomerVisitToolStripMenuItem})
+        Me.CardProcessToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AddANewCardToDatabaseToolStripMenuItem, Me.ActivateACardToolStripMenuItem, Me.ToolStripSeparator1, Me.AddCreditToACardToolStripMenuItem, Me.ChargeACardToolStripMenuItem, Me.ToolStripSeparator3, Me.AddRewardsPointsToolStripMenuItem, Me.ChargePointsFromACardToolStripMenuItem, Me.ToolStripSeparator2, Me.CancelACardToolStripMenuItem, Me.FindCardNumberToolStripMenuItem, Me.CustomerVisitToolStripMenuItem, Me.EmailAndTextMessageOptinToolStripMenuItem})
         Me.CardProcessToolStripMenuItem.Name = "CardProcessToolStripMenuItem"
         Me.CardProcessToolStripMenuItem.Size = New System.Drawing.Size(87, 20)
         Me.CardProcessToolStripMenuItem.Text = "Card Process"
@@ -246,9 +250,15 @@ Partial Class Form1
         Me.CustomerVisitToolStripMenuItem.Size = New System.Drawing.Size(228, 22)
         Me.CustomerVisitToolStripMenuItem.Text = "Customer Visit"
         '
+        'EmailAndTextMessageOptinToolStripMenuItem
+        '
+        Me.EmailAndTextMessageOptinToolStripMenuItem.Name = "EmailAndTextMessageOptinToolStripMenuItem"
+        Me.EmailAndTextMessageOptinToolStripMenuItem.Size = New System.Drawing.Size(228, 22)
+        Me.EmailAndTextMessageOptinToolStripMenuItem.Text = "Email and Text Message Opt-in"
+        '
         'OffersToolStripMenuItem
         '
-        Me.OffersToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AddNewOfferToolStripMenuItem, Me.CurrentOffersToolStripMenuItem})
+        Me.OffersToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AddNewOfferToolStripMenuItem, Me.CurrentOffersToolStripMenuItem, Me.EditOfferToolStripMenuItem, Me.SeeOffersOnTheWebToolStripMenuItem})
         Me.OffersToolStripMenuItem.Name = "OffersToolStripMenuItem"
         Me.OffersToolStripMenuItem.Size = New System.Drawing.Size(51, 20)
         Me.OffersToolStripMenuItem.Text = "Offers"
@@ -265,9 +275,21 @@ Partial Class Form1
         Me.CurrentOffersToolStripMenuItem.Size = New System.Drawing.Size(153, 22)
         Me.CurrentOffersToolStripMenuItem.Text = "Current Offers"
         '
+        'EditOfferToolStripMenuItem
+        '
+        Me.EditOfferToolStripMenuItem.Name = "EditOfferToolStripMenuItem"
+        Me.EditOfferToolStripMenuItem.Size = New System.Drawing.Size(153, 22)
+        Me.EditOfferToolStripMenuItem.Text = "Manage Offers"
+        '
+        'SeeOffersOnTheWebToolStripMenuItem
+        '
+        Me.SeeOffersOnTheWebToolStripMenuItem.Name = "SeeOffersOnTheWebToolStripMenuItem"
+        Me.SeeOffersOnTheWebToolStripMenuItem.Size = New System.Drawing.Size(153, 22)
+        Me.SeeOffersOnTheWebToolStripMenuItem.Text = "See Offers on the Web"
+        '
         'ReportToolStripMenuItem
         '
-        Me.ReportToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.CustomerListToolStripMenuItem, Me.CustomerStatementToolStripMenuItem})
+        Me.ReportToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.CustomerListToolStripMenuItem, Me.CustomerStatementToolStripMenuItem, Me.DonorsToolStripMenuItem})
         Me.ReportToolStripMenuItem.Name = "ReportToolStripMenuItem"
         Me.ReportToolStripMenuItem.Size = New System.Drawing.Size(59, 20)
         Me.ReportToolStripMenuItem.Text = "Reports"
@@ -289,6 +311,12 @@ Partial Class Form1
         Me.CustomerStatementToolStripMenuItem.Name = "CustomerStatementToolStripMenuItem"
         Me.CustomerStatementToolStripMenuItem.Size = New System.Drawing.Size(196, 22)
         Me.CustomerStatementToolStripMenuItem.Text = "Customer Statement"
+        '
+        'DonorsToolStripMenuItem
+        '
+        Me.DonorsToolStripMenuItem.Name = "DonorsToolStripMenuItem"
+        Me.DonorsToolStripMenuItem.Size = New System.Drawing.Size(196, 22)
+        Me.DonorsToolStripMenuItem.Text = "Donors and Donations"
         '
         'SupportToolStripMenuItem
         '
@@ -593,5 +621,9 @@ Partial Class Form1
     Friend WithEvents ToolStripButton11 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents CustomerStatementToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EmailAndTextMessageOptinToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditOfferToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeeOffersOnTheWebToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DonorsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
 End Class

@@ -151,7 +151,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub EditOfferToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EditOfferToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditOfferToolStripMenuItem.Click
         Dim myform As New manageoffers
         myform.MdiParent = Me
         myform.Show()
@@ -315,7 +315,7 @@ Public Class Form1
         Me.Close()
     End Sub
 
-    Private Sub DonorsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DonorsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DonorsToolStripMenuItem.Click
         If LCase(myuser) = "admin" Then
 
             Dim myform As New donors
@@ -343,7 +343,7 @@ Public Class Form1
     Private Sub set_my_tweet()
 
         Dim tw As New TwitterVB2.TwitterAPI
-        Dim urL As String = tw.GetAuthorizationLink("YOUR_TWITTER_CONSUMER_KEY", "YOUR_TWITTER_CONSUMER_SECRET")
+        Dim urL As String = tw.GetAuthorizationLink(TWITKEY, TWITSECRET)
         Dim pin As String = Nothing
 
         Dim done As Boolean = False
@@ -393,7 +393,7 @@ Public Class Form1
         myform.Show()
     End Sub
 
-    Private Sub EmailAndTextMessageOptinToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EmailAndTextMessageOptinToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EmailAndTextMessageOptinToolStripMenuItem.Click
         Dim myform As New advertising
         myform.MdiParent = Me
         myform.Show()
@@ -497,7 +497,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub SeeOffersOnTheWebToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SeeOffersOnTheWebToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeeOffersOnTheWebToolStripMenuItem.Click
 
         Dim myform As New webshow
         myform.webpage = "http://offers.example/pager.php?biz=" & BUSINESS
