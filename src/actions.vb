@@ -32,6 +32,28 @@ Public Module actions
         Return Not (Char.IsDigit(ChrW(key)) OrElse key = Asc(".") OrElse key < 32)
     End Function
 
+    ''' <summary>
+    ''' The hidden swipe box of the card forms: the ready icon shows while it has focus, and a swipe
+    ''' (a "^" in the text, or 12 characters or more) puts the card number it holds into the card box.
+    ''' </summary>
+    Public Sub swipe_box(ByVal swipe As TextBox, ByVal card As TextBox, ByVal ready As Control, ByVal not_ready As Control)
+        AddHandler swipe.GotFocus, Sub()
+                                       ready.Visible = True
+                                       not_ready.Visible = False
+                                   End Sub
+        AddHandler swipe.LostFocus, Sub()
+                                        ready.Visible = False
+                                        not_ready.Visible = True
+                                    End Sub
+        AddHandler swipe.TextChanged, Sub()
+                                          If swipe.Text.LastIndexOf("^") >= 0 Or swipe.Text.Length >= 12 Then
+                                              card.Text = parse_card(swipe.Text)
+                                              swipe.Select()
+                                              swipe.Focus()
+                                          End If
+                                      End Sub
+    End Sub
+
     Public Sub format_datagridview(ByVal grid As DataGridView)
         grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         grid.AutoResizeColumns()

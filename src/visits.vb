@@ -5,30 +5,13 @@ Public Class visits
     Dim CARDS As String = ConfigurationManager.AppSettings("CARDS")
     Public visit_user As String = Nothing
 
-    Private Sub cardno_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cardno.GotFocus
-        PictureBox1.Visible = True
-        PictureBox3.Visible = False
-    End Sub
-
-    Private Sub cardno_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cardno.LostFocus
-        PictureBox1.Visible = False
-        PictureBox3.Visible = True
-    End Sub
-
-    Private Sub cardno_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cardno.TextChanged
-        If cardno.Text.LastIndexOf("^") >= 0 Or cardno.Text.Length >= 12 Then
-            TextBox1.Text = transactions.parse_card(cardno.Text)
-            cardno.Select()
-            cardno.Focus()
-        End If
-    End Sub
-
     Private Sub visits_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize, Me.SizeChanged
         size_limit(GroupBox1, Me)
         centrize_panel(GroupBox1, Me)
     End Sub
 
     Private Sub visits_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        swipe_box(cardno, TextBox1, PictureBox1, PictureBox3)
         TextBox1.MaxLength = CARDS
     End Sub
 

@@ -158,7 +158,8 @@ Public Class CardTests
         Run(Sub()
                 Dim f As credit = Open(Of credit)("ToolStripButton3")
                 Assert.Equal("admin", f.credit_user)
-                Ctl(Of TextBox)(f, "TextBox1").Text = card
+                Ctl(Of TextBox)(f, "cardno").Text = ";" & card & "=2512?"
+                Assert.Equal(card, Ctl(Of TextBox)(f, "TextBox1").Text)
                 Assert.Equal("10.00", Ctl(Of TextBox)(f, "TextBox2").Text)
                 Ctl(Of TextBox)(f, "TextBox4").Text = "15.5"
                 Ctl(Of Button)(f, "Button1").PerformClick()
