@@ -1,23 +1,27 @@
 ' Stand-in for TwitterVB2, the client of a sign-in and posting service that this machine cannot
-' reach. Any PIN of digits signs in and gets new tokens; a status posted with all four keys is
-' appended to tweets.txt beside the program.
+' reach. The authorization link is a local page showing a PIN the stand-in made; that PIN signs in
+' and gets new tokens. A status posted with all four keys is appended to tweets.txt beside the
+' program.
 Imports System.IO
 
 Namespace TwitterVB2
 
     Public Class TwitterAPI
-        Private consumer_key, consumer_secret As String
+        Private consumer_key, consumer_secret, pin_made As String
         Public ReadOnly Property OAuth_Token As String
         Public ReadOnly Property OAuth_TokenSecret As String
 
         Public Function GetAuthorizationLink(ByVal ConsumerKey As String, ByVal ConsumerSecret As String) As String
             consumer_key = ConsumerKey
             consumer_secret = ConsumerSecret
-            Return "http://localhost/oauth/authorize?oauth_token=" & Guid.NewGuid().ToString("N")
+            pin_made = New Random().Next(1000000, 9999999).ToString()
+            Dim page As String = Path.Combine(Path.GetTempPath(), "twitter-authorize-" & Guid.NewGuid().ToString("N") & ".html")
+            File.WriteAllText(page, "<html><body><p>Allow this program to post your tweets.</p><p>PIN: " & pin_made & "</p></body></html>")
+            Return New Uri(page).AbsoluteUri
         End Function
 
         Public Function ValidatePIN(ByVal PIN As String) As Boolean
-            If String.IsNullOrEmpty(consumer_key) OrElse String.IsNullOrEmpty(PIN) OrElse Not IsNumeric(PIN) Then Return False
+            If String.IsNullOrEmpty(consumer_key) OrElse pin_made Is Nothing OrElse PIN <> pin_made Then Return False
             _OAuth_Token = Guid.NewGuid().ToString("N")
             _OAuth_TokenSecret = Guid.NewGuid().ToString("N")
             Return True
