@@ -417,6 +417,7 @@ Public Class Form1
         Dim log As New login
 
         log.MdiParent = Me
+        AddHandler log.FormClosed, Sub() If close_from_login Then Me.Close()
         log.Show()
         StringFunctions.form_open = True
     End Sub

@@ -74,6 +74,7 @@ Public Class cards
     Private Sub reset_form()
         TextBox1.ResetText()
         TextBox2.ResetText()
+        TextBox3.ResetText()
         TextBox9.ResetText()
         ' The birth date defaults to eighteen years before today.
         DateTimePicker1.Value = Date.Today.AddYears(-18)

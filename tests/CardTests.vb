@@ -19,6 +19,7 @@ Public Class CardTests
                 Ctl(Of TextBox)(f, "TextBox3").Text = "5550101234"
                 Ctl(Of TextBox)(f, "TextBox9").Text = "ada@example.com"
                 Ctl(Of Button)(f, "Button1").PerformClick()
+                Assert.Equal("", Ctl(Of TextBox)(f, "TextBox3").Text)
             End Sub)
         Assert.Contains("Customer data added successfully", Dialogs.Last)
         Assert.Equal("Active", Db.Value("select card_status from uwad_cards where card_no=@p0", card))

@@ -70,6 +70,22 @@ Public Class StartTests
                 LogIn(again, "admin", "temp86admin")
                 Form1.Controls.OfType(Of MdiClient)().Single().Focus()
                 Assert.True(Form1.MainMenuStrip.Enabled)
+                ' EXIT on the login after logout ends the program with no question; the close is kept from ending the tests.
+                Dim ended As Boolean = False
+                Dim keep As FormClosingEventHandler = Sub(sender, e)
+                                                          ended = True
+                                                          e.Cancel = True
+                                                      End Sub
+                Click("LogoutToolStripMenuItem")
+                Dialogs.Clear()
+                AddHandler Form1.FormClosing, keep
+                Ctl(Of Button)(Form1.MdiChildren.OfType(Of login)().Single(), "Button2").PerformClick()
+                RemoveHandler Form1.FormClosing, keep
+                Form1.close_from_login = False
+                Assert.True(ended)
+                Assert.Empty(Dialogs.Seen)
+                Form1.Controls.OfType(Of MdiClient)().Single().Focus()
+                log_in_again("admin", "temp86admin")
             End Sub)
     End Sub
 
