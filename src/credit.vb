@@ -35,10 +35,12 @@ Public Class credit
     End Sub
 
     ''' <summary>
-    ''' True when the card is in the data base and Active; otherwise the user is told why.
+    ''' True when the card number has its digits, is in the data base and is Active; otherwise the user is told why.
     ''' </summary>
-    Friend Shared Function active_card(ByVal card As String) As Boolean
-        If Not logininfo("select * from uwad_cards where card_no=@p0", card) Then
+    Friend Shared Function active_card(ByVal card As String, ByVal digits As String) As Boolean
+        If card.Length < digits Then
+            MessageBox.Show("Please make sure that a " & digits & " digits card number is entered.", "Invalid Card Number", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        ElseIf Not logininfo("select * from uwad_cards where card_no=@p0", card) Then
             MessageBox.Show("This card does not exist in our data base.", "Invalid Card Number", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         ElseIf logininfo("select * from uwad_cards where card_no=@p0 and card_status<>'Active'", card) Then
             MessageBox.Show("This card has not been activated.", "Inactive Card", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -49,11 +51,7 @@ Public Class credit
     End Function
 
     Private Function check_card() As Boolean
-        If TextBox1.Text.Length < CARDS Then
-            MessageBox.Show("Please make sure that a " & CARDS & " digits card number is entered.", "Invalid Card Number", MessageBoxButtons.OK, MessageBoxIcon.Error)
-        ElseIf active_card(TextBox1.Text) Then
-            Return True
-        End If
+        If active_card(TextBox1.Text, CARDS) Then Return True
         reset_c_form()
         Return False
     End Function

@@ -24,8 +24,7 @@ Public Class visits
     End Sub
 
     Private Function check_card() As Boolean
-        If TextBox1.Text.Length >= CARDS AndAlso credit.active_card(TextBox1.Text) Then Return True
-        If TextBox1.Text.Length < CARDS Then MessageBox.Show("Please make sure that a " & CARDS & " digits card number is entered.", "Invalid Card Number", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        If credit.active_card(TextBox1.Text, CARDS) Then Return True
         reset_v_form()
         Return False
     End Function
