@@ -49,10 +49,9 @@ CREATE TABLE uwad_customer (
   customer_phone VARCHAR(20)
 );
 
--- visit_date holds Date.Now as the program's culture writes it.
 CREATE TABLE uwad_visit (
   visit_id INT AUTO_INCREMENT PRIMARY KEY,
-  visit_date VARCHAR(30) NOT NULL,
+  visit_date DATETIME NOT NULL,
   visit_customer INT NOT NULL,
   visit_card VARCHAR(32) NOT NULL,
   visit_business INT NOT NULL
@@ -88,7 +87,7 @@ CREATE TABLE uwad_optin (
   optin_business INT NOT NULL,
   optin_email VARCHAR(3) NOT NULL DEFAULT 'No',
   optin_txt VARCHAR(3) NOT NULL DEFAULT 'No',
-  optin_date VARCHAR(30),
+  optin_date DATETIME,
   PRIMARY KEY (optin_customer, optin_business)
 );
 

@@ -34,7 +34,7 @@ Public Class Form1
                 Dim mydir As String
                 Dim MyProcInfo As ProcessStartInfo
                 mydir = Environment.GetFolderPath(Environment.SpecialFolder.System)
-                MyProcInfo = New ProcessStartInfo(mydir & "\msiexec.exe", "/i """ & msipath & """")
+                MyProcInfo = New ProcessStartInfo(mydir & "\msiexec.exe", "/x """ & msipath & """")
 
                 Process.Start(MyProcInfo)
                 Me.Close()

@@ -35,6 +35,7 @@ Public Module actions
     ''' <summary>
     ''' The hidden swipe box of the card forms: the ready icon shows while it has focus, and a swipe
     ''' (a "^" in the text, or 12 characters or more) puts the card number it holds into the card box.
+    ''' Once the track's end mark "?" is in, the track is selected, so the next swipe replaces it.
     ''' </summary>
     Public Sub swipe_box(ByVal swipe As TextBox, ByVal card As TextBox, ByVal ready As Control, ByVal not_ready As Control)
         AddHandler swipe.GotFocus, Sub()
@@ -50,6 +51,7 @@ Public Module actions
                                               card.Text = parse_card(swipe.Text)
                                               swipe.Select()
                                               swipe.Focus()
+                                              If swipe.Text.EndsWith("?") Then swipe.SelectAll()
                                           End If
                                       End Sub
     End Sub

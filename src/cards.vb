@@ -53,7 +53,8 @@ Public Class cards
     ''' <summary>
     ''' Each keystroke of a swipe raises this, so parse_card runs on every partial read and TextBox1
     ''' ends up holding the parse of the full text. Focus goes back to cardata so the rest of the
-    ''' swipe keeps arriving here.
+    ''' swipe keeps arriving here, and once the track's end mark "?" is in, the track is selected
+    ''' so that the next swipe replaces it.
     ''' </summary>
     Private Sub cardata_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cardata.TextChanged
         Dim outputaccount As String = parse_card(cardata.Text)
@@ -61,6 +62,7 @@ Public Class cards
         TextBox1.Text = outputaccount
         cardata.Select()
         cardata.Focus()
+        If cardata.Text.EndsWith("?") Then cardata.SelectAll()
     End Sub
 
     Private Sub cards_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -186,11 +188,11 @@ Public Class cards
             ' logged, credited or emailed.
             If (dbase.ActionRecord(sql) > 0) Then
 
-                sql = "update uwad_cards SET card_status='Active', card_activated='" & DateTime.Now.ToString(dateformat) & "', card_biz=" & BUSINESS & " where card_no='" & sql_safe(TextBox1.Text) & "'"
+                sql = "update uwad_cards SET card_status='Active', card_activated='" & DateTime.Now.ToString(dateformat) & "', card_biz=" & BUSINESS & " where card_no='" & sql_safe(TextBox1.Text) & "' and card_biz=" & BUSINESS
                 dbase.ActionRecord(sql)
                 dbase.ActionRecord("insert into uwad_card_history(card_no,card_action,card_user,card_business,card_date,card_amount) values('" & sql_safe(TextBox1.Text) & "','ACTIVATE','" & sql_safe(acting_user) & "'," & BUSINESS & ",'" & DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & "',0)")
                 ' customer_id is looked up after the customer insert, so it finds the new row.
-                dbase.ActionRecord("insert into uwad_visit(visit_date,visit_customer,visit_card,visit_business) values('" & Date.Now & "'," & customer_id(TextBox1.Text) & ",'" & sql_safe(TextBox1.Text) & "'," & BUSINESS & ")")
+                dbase.ActionRecord("insert into uwad_visit(visit_date,visit_customer,visit_card,visit_business) values('" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "'," & customer_id(TextBox1.Text) & ",'" & sql_safe(TextBox1.Text) & "'," & BUSINESS & ")")
                 ' New cards start with 0 cash value and 1 point, which matches the init_value of 0
                 ' in the message below.
                 dbase.ActionRecord("insert into uwad_value(card_no,card_value,card_points,card_business,card_special) values('" & sql_safe(TextBox1.Text) & "',0,1," & BUSINESS & ",0)")
@@ -215,7 +217,7 @@ Public Class cards
 
     ''' <summary>
     ''' Fills the form from the first matching customer. Any gender other than "M" shows as Female.
-    ''' The birth date comes back as mm/dd/yyyy text and is converted when assigned to the picker.
+    ''' The birth date comes back as mm/dd/yyyy text and is read in that form, whatever the culture.
     ''' </summary>
     Private Sub show_customer(ByVal cardno As String)
         Dim tb As New DataTable
@@ -233,7 +235,7 @@ Public Class cards
                 Else
                     ListBox1.SelectedIndex = 1
                 End If
-                DateTimePicker1.Value = tb.Rows(0).Item(3).ToString()
+                DateTimePicker1.Value = Date.ParseExact(tb.Rows(0).Item(3).ToString(), "MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture)
                 TextBox9.Text = tb.Rows(0).Item(4).ToString()
                 TextBox3.Text = tb.Rows(0).Item(5).ToString()
                 updatecustomer = True

@@ -33,12 +33,14 @@ Public Class charge
     Private Sub cardno_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cardno.TextChanged
         ' A "^" in the input, or 12 or more characters, counts as a swipe. Setting TextBox1 fires
         ' its TextChanged handler, which validates the card and loads its balance. Refocusing
-        ' keeps the hidden box ready for the next swipe.
+        ' keeps the hidden box ready for the next swipe, and selecting the track once its end mark
+        ' "?" is in lets that swipe replace it.
         If cardno.Text.LastIndexOf("^") >= 0 Or cardno.Text.Length >= 12 Then
             Dim card As String = transactions.parse_card(cardno.Text)
             TextBox1.Text = card
             cardno.Select()
             cardno.Focus()
+            If cardno.Text.EndsWith("?") Then cardno.SelectAll()
         End If
     End Sub
     ''' <summary>
@@ -160,10 +162,10 @@ Public Class charge
                 If ActionRecord("update uwad_value set card_value=card_value-" & CDec(TextBox4.Text) & " where card_no='" & sql_text(TextBox1.Text) & "' and card_business=" & BUSINESS) > 0 Then
                     ' This format matches a MySQL datetime literal.
                     ActionRecord("insert into uwad_card_history(card_no,card_action,card_user,card_business,card_date,card_amount) values('" & sql_text(TextBox1.Text) & "','DEBIT','" & sql_text(card_user) & "'," & BUSINESS & ",'" & DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & "'," & CDec(Val(TextBox4.Text)) & ")")
-                    ActionRecord("insert into uwad_visit(visit_date,visit_customer,visit_card,visit_business) values('" & DateTime.Now & "'," & dbase.customer_id(TextBox1.Text) & ",'" & sql_text(TextBox1.Text) & "'," & BUSINESS & ")")
+                    ActionRecord("insert into uwad_visit(visit_date,visit_customer,visit_card,visit_business) values('" & DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & "'," & dbase.customer_id(TextBox1.Text) & ",'" & sql_text(TextBox1.Text) & "'," & BUSINESS & ")")
+                    am = Val(TextBox4.Text)
                     TextBox4.ResetText()
                     check_valeu(TextBox1.Text, 1)
-                    am = Val(TextBox4.Text)
                     ' Setting DialogResult closes the form when it was opened with ShowDialog.
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                 End If

@@ -19,6 +19,8 @@ Public Class chargepoint
             TextBox1.Text = c
             cardno.Select()
             cardno.Focus()
+            ' The whole track is selected once its end mark is in, so the next swipe replaces it.
+            If cardno.Text.EndsWith("?") Then cardno.SelectAll()
         End If
     End Sub
     Private Sub charge_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
@@ -156,12 +158,12 @@ Public Class chargepoint
             End If
             Dim t As Integer = dbase.ActionRecord("update uwad_value set card_points=card_points-" + CStr(CDec(TextBox4.Text)) + " where card_no='" + sql_text(TextBox1.Text) + "' and card_business=" + BUSINESS)
             If t > 0 Then
-                sql = "insert into uwad_visit(visit_date,visit_customer,visit_card,visit_business) values('" + CStr(DateTime.Now) + "'," + CStr(dbase.customer_id(TextBox1.Text)) + ",'" + sql_text(TextBox1.Text) + "'," + _
+                sql = "insert into uwad_visit(visit_date,visit_customer,visit_card,visit_business) values('" + DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") + "'," + CStr(dbase.customer_id(TextBox1.Text)) + ",'" + sql_text(TextBox1.Text) + "'," + _
                 BUSINESS + ")"
                 dbase.ActionRecord(sql)
+                charged_value = Val(TextBox4.Text)
                 TextBox4.ResetText()
                 check_valeu(TextBox1.Text, 1)
-                charged_value = Val(TextBox4.Text)
                 Me.DialogResult = Windows.Forms.DialogResult.OK
             End If
         Catch ex As Exception

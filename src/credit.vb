@@ -90,7 +90,7 @@ Public Class credit
                 If history_action IsNot Nothing Then
                     ActionRecord("insert into uwad_card_history(card_no,card_action,card_user,card_business,card_date,card_amount) values(@p0,@p1,@p2,@p3,@p4,@p5)", TextBox1.Text, history_action, credit_user, BUSINESS, DateTime.Now, amount)
                 End If
-                ActionRecord("insert into uwad_visit(visit_date,visit_customer,visit_card,visit_business) values(@p0,@p1,@p2,@p3)", DateTime.Now.ToString(), customer_id(TextBox1.Text), TextBox1.Text, BUSINESS)
+                ActionRecord("insert into uwad_visit(visit_date,visit_customer,visit_card,visit_business) values(@p0,@p1,@p2,@p3)", DateTime.Now, customer_id(TextBox1.Text), TextBox1.Text, BUSINESS)
                 TextBox4.ResetText()
                 show_value()
                 MessageBox.Show(amount & " was added to card number " & TextBox1.Text & ".", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -120,12 +120,18 @@ Public Class customers
         End Try
 
         ' The save dialog has already confirmed the overwrite, so the old file is removed before
-        ' SaveAs writes the new one.
-        If System.IO.File.Exists(ExcelSaveda) Then
-            System.IO.File.Delete(ExcelSaveda)
-        End If
+        ' SaveAs writes the new one. If either fails, the hidden Excel is quit before the error goes
+        ' on to get_name.
+        Try
+            If System.IO.File.Exists(ExcelSaveda) Then
+                System.IO.File.Delete(ExcelSaveda)
+            End If
 
-        wb.SaveAs(ExcelSaveda)
+            wb.SaveAs(ExcelSaveda)
+        Catch
+            x.Quit()
+            Throw
+        End Try
         MessageBox.Show("Data transfer completed successfully.", "Data Transfer", MessageBoxButtons.OK, MessageBoxIcon.Information)
         ' The workbook is reopened and Excel is left visible, so the user owns that Excel instance
         ' from here on.

@@ -200,7 +200,7 @@ Public Class dbase
             If logininfo("select * from uwad_optin where optin_customer=" & customer & " and optin_business=" & bus) = True Then
                 ActionRecord("update uwad_optin set optin_email='" & MySqlHelper.EscapeString(opt_em) & "', optin_txt='" & MySqlHelper.EscapeString(opt_txt) & "' where optin_customer=" & customer & " and optin_business=" & bus)
             Else
-                ActionRecord("insert into uwad_optin (optin_customer,optin_business,optin_email,optin_txt,optin_date) values(" & customer & "," & bus & ",'" & MySqlHelper.EscapeString(opt_em) & "','" & MySqlHelper.EscapeString(opt_txt) & "','" & Date.Now & "')")
+                ActionRecord("insert into uwad_optin (optin_customer,optin_business,optin_email,optin_txt,optin_date) values(" & customer & "," & bus & ",'" & MySqlHelper.EscapeString(opt_em) & "','" & MySqlHelper.EscapeString(opt_txt) & "','" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "')")
             End If
         Catch ex As Exception
             MessageBox.Show("An error occured while your request being processed.", "Error 1001", MessageBoxButtons.OK, MessageBoxIcon.Error)

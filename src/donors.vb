@@ -63,14 +63,14 @@ Public Class donors
 
     Private Sub add_total_nodes(ByVal n As TreeNode)
         ' Mid is 1-based and IndexOf is 0-based, so for "17) 25.5" IndexOf gives 2 and Mid starts
-        ' at 4, reading "25.5". Charity nodes have no ") ", so Val gets the whole name and returns
-        ' 0 when it does not start with a digit, leaving the total as it is.
-        If n.Checked = True AndAlso Val(Mid(n.Text, n.Text.IndexOf(") ") + 2, n.Text.Length)) > 0 Then
+        ' at 4, reading "25.5". Charity nodes have no parent and leave the total as it is, even
+        ' when their name starts with a digit.
+        If n.Checked = True AndAlso n.Parent IsNot Nothing AndAlso Val(Mid(n.Text, n.Text.IndexOf(") ") + 2, n.Text.Length)) > 0 Then
             TextBox1.Text = Val(TextBox1.Text) + Val(Mid(n.Text, n.Text.IndexOf(") ") + 2, n.Text.Length))
         End If
         ' Unchecking subtracts the same amount that checking added, so the total stays equal to
         ' the sum of the checked donations.
-        If n.Checked = False AndAlso Val(Mid(n.Text, n.Text.IndexOf(") ") + 2, n.Text.Length)) > 0 Then
+        If n.Checked = False AndAlso n.Parent IsNot Nothing AndAlso Val(Mid(n.Text, n.Text.IndexOf(") ") + 2, n.Text.Length)) > 0 Then
             TextBox1.Text = Val(TextBox1.Text) - Val(Mid(n.Text, n.Text.IndexOf(") ") + 2, n.Text.Length))
         End If
     End Sub
@@ -86,10 +86,14 @@ Public Class donors
                 ' If a later step throws, the tree stays disabled until Reset reloads it.
                 TreeView1.Enabled = False
 
-                ' InputBox returns an empty string on Cancel, so this keeps asking until a
-                ' reference is entered.
+                ' InputBox returns an empty string on Cancel, so an empty answer cancels the payment
+                ' and gives the tree back.
                 While trxn Is Nothing Or trxn = ""
                     trxn = InputBox("Please enter payment id (check no, transaction no or a note)", "Paid")
+                    If trxn = "" Then
+                        TreeView1.Enabled = True
+                        Exit Sub
+                    End If
                 End While
 
                 For Each treep In TreeView1.Nodes

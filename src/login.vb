@@ -32,7 +32,7 @@ Public Class login
         If dt IsNot Nothing Then
             Form1.logged_in_user = dt.Rows(0).Item(1).ToString
 
-            dbase.ActionRecord("update uwad_users set user_login='" & Date.Now.ToString(date_format) & "' where user_business=" & BUSINESS)
+            dbase.ActionRecord("update uwad_users set user_login='" & Date.Now.ToString(date_format) & "' where user_business=" & BUSINESS & " and user_name=@p0", user)
 
             If pass.StartsWith("temp86", StringComparison.Ordinal) Then MessageBox.Show("Please make sure to change your password before next login. Your current password could easily be compromised.", "Change Password", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 

@@ -90,7 +90,9 @@ Public Class manageoffers
 
     End Sub
     Private Sub DeleteOfferToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteOfferToolStripMenuItem.Click
-        ' Val yields 0 for a missing or non-numeric id, and 0 matches no row.
+        ' With no current row there is no offer to delete. Val yields 0 for a missing or non-numeric
+        ' id, and 0 matches no row.
+        If DataGrid1.CurrentRowIndex < 0 Then Exit Sub
         remove_offer(Val(DataGrid1.Item(DataGrid1.CurrentRowIndex, 0).ToString()))
         ' The grid is unbound first so fill_fields clears the panel instead of keeping the deleted
         ' offer's values.

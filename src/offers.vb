@@ -142,6 +142,8 @@ Public Class offers
             End If
         Catch ex As Exception
             MessageBox.Show("Process failed. " & ex.Message, "Error 112", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            ft.Dispose()
         End Try
     End Sub
 
@@ -212,11 +214,17 @@ Public Class offers
             isOkToSave = False
         End Try
         ' The dialog has already confirmed any overwrite, and deleting the file keeps SaveAs from
-        ' prompting a second time.
-        If System.IO.File.Exists(saveAs) Then
-            System.IO.File.Delete(saveAs)
-        End If
-        objBook.SaveAs(saveAs)
+        ' prompting a second time. If either fails, the hidden Excel is quit before the error
+        ' goes on to get_name.
+        Try
+            If System.IO.File.Exists(saveAs) Then
+                System.IO.File.Delete(saveAs)
+            End If
+            objBook.SaveAs(saveAs)
+        Catch
+            objExcel.Quit()
+            Throw
+        End Try
         MessageBox.Show("Data transfer completed successfully.", "Data Transfer", MessageBoxButtons.OK, MessageBoxIcon.Information)
         ' The saved file is reopened in the same Excel instance and left open for the user.
         objExcel.Workbooks.Open(saveAs)

@@ -25,9 +25,9 @@ Public Class transactions
     End Function
 
     Public Shared Function make_trx_no() As Double
-        ' Output follows the current culture's date format, and calls within one second return the
-        ' same number.
-        Dim uniqueName As String = Date.Now.ToString()
+        ' The date and time, year first with fixed widths, in any culture: calls within one second
+        ' return the same number.
+        Dim uniqueName As String = Date.Now.ToString("yyyyMMddHHmmss")
         uniqueName = uniqueName.Replace("/", "")
         uniqueName = uniqueName.Replace(":", "")
         uniqueName = uniqueName.Replace(" ", "")

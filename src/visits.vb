@@ -49,7 +49,7 @@ Public Class visits
     Private Sub submit_visit()
         If Not check_card() Then Exit Sub
         Try
-            If ActionRecord("insert into uwad_visit(visit_date,visit_customer,visit_card,visit_business) values(@p0,@p1,@p2,@p3)", DateTime.Now.ToString(), customer_id(TextBox1.Text), TextBox1.Text, BUSINESS) > 0 Then
+            If ActionRecord("insert into uwad_visit(visit_date,visit_customer,visit_card,visit_business) values(@p0,@p1,@p2,@p3)", DateTime.Now, customer_id(TextBox1.Text), TextBox1.Text, BUSINESS) > 0 Then
                 ActionRecord("update uwad_value set card_points=card_points+1 where card_no=@p0 and card_business=@p1", TextBox1.Text, BUSINESS)
                 show_customer()
                 MessageBox.Show("The visit was recorded.", "Customer Visit", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -11,6 +11,9 @@ Public Class CardTests
         Dim card As String = Db.Card(active:=False)
         Run(Sub()
                 Dim f As cards = Open(Of cards)("ActivateACardToolStripMenuItem")
+                Swipe(Ctl(Of TextBox)(f, "cardata"), "1111222233334444")
+                Swipe(Ctl(Of TextBox)(f, "cardata"), card)
+                Assert.Equal(card, Ctl(Of TextBox)(f, "TextBox1").Text)
                 Ctl(Of TextBox)(f, "TextBox1").Text = card
                 LeaveBox(Ctl(Of TextBox)(f, "TextBox1"))
                 Ctl(Of TextBox)(f, "TextBox1").Text = card
@@ -31,6 +34,17 @@ Public Class CardTests
         Dim mail As String = User.Mail(card).Single()
         Assert.Contains("ada@example.com", mail)
         Assert.Contains("Your Enchanted Reward Card", mail)
+        ' A swiped card of another business stays that business's card.
+        Dim foreign As String = Db.Card(active:=False)
+        Db.Exec("update uwad_cards set card_biz=2 where card_no=@p0", foreign)
+        Run(Sub()
+                Dim f As cards = Form1.MdiChildren.OfType(Of cards)().Last()
+                Swipe(Ctl(Of TextBox)(f, "cardata"), foreign)
+                Ctl(Of TextBox)(f, "TextBox2").Text = "Elsewhere Customer"
+                Ctl(Of ListBox)(f, "ListBox1").SelectedIndex = 0
+                Ctl(Of Button)(f, "Button1").PerformClick()
+            End Sub)
+        Assert.Equal(2, Db.Value("select card_biz from uwad_cards where card_no=@p0 and card_status='Inactive'", foreign))
     End Sub
 
     <Fact>
@@ -39,7 +53,11 @@ Public Class CardTests
         Run(Sub()
                 Dim f As cards = Open(Of cards)("ToolStripButton2")
                 Ctl(Of TextBox)(f, "TextBox1").Text = card
+                Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
                 LeaveBox(Ctl(Of TextBox)(f, "TextBox1"))
+                Threading.Thread.CurrentThread.CurrentCulture = culture
+                Assert.Equal(#12/31/1990#, Ctl(Of DateTimePicker)(f, "DateTimePicker1").Value)
                 Assert.Equal("Grace Hopper", Ctl(Of TextBox)(f, "TextBox2").Text)
                 Assert.Equal("Update Customer Info", Ctl(Of Button)(f, "Button1").Text)
                 Ctl(Of TextBox)(f, "TextBox3").Text = "5550109999"
@@ -73,7 +91,8 @@ Public Class CardTests
         Dim card As String = Db.Card(credit:=50, points:=3)
         Run(Sub()
                 Dim f As charge = Open(Of charge)("ChargeACardToolStripMenuItem")
-                Ctl(Of TextBox)(f, "TextBox1").Text = card
+                Swipe(Ctl(Of TextBox)(f, "cardno"), Db.Card(credit:=5))
+                Swipe(Ctl(Of TextBox)(f, "cardno"), card)
                 Assert.Equal("50.00", Ctl(Of TextBox)(f, "TextBox2").Text)
                 Ctl(Of TextBox)(f, "TextBox4").Text = "20"
                 Ctl(Of Button)(f, "Button1").PerformClick()
@@ -111,7 +130,8 @@ Public Class CardTests
         Dim card As String = Db.Card(points:=10)
         Run(Sub()
                 Dim f As chargepoint = Open(Of chargepoint)("ChargePointsFromACardToolStripMenuItem")
-                Ctl(Of TextBox)(f, "TextBox1").Text = card
+                Swipe(Ctl(Of TextBox)(f, "cardno"), Db.Card(points:=5))
+                Swipe(Ctl(Of TextBox)(f, "cardno"), card)
                 Ctl(Of TextBox)(f, "TextBox4").Text = "11"
                 Ctl(Of Button)(f, "Button1").PerformClick()
                 Assert.Contains("Charge amount cannot exceed card value!", Dialogs.Last)
@@ -159,7 +179,8 @@ Public Class CardTests
         Run(Sub()
                 Dim f As credit = Open(Of credit)("ToolStripButton3")
                 Assert.Equal("admin", f.credit_user)
-                Ctl(Of TextBox)(f, "cardno").Text = ";" & card & "=2512?"
+                Swipe(Ctl(Of TextBox)(f, "cardno"), Db.Card(credit:=1))
+                Swipe(Ctl(Of TextBox)(f, "cardno"), card)
                 Assert.Equal(card, Ctl(Of TextBox)(f, "TextBox1").Text)
                 Assert.Equal("10.00", Ctl(Of TextBox)(f, "TextBox2").Text)
                 Ctl(Of TextBox)(f, "TextBox4").Text = "15.5"
@@ -277,5 +298,13 @@ Public Class CardTests
         Assert.Equal("No", Db.Value("select optin_email from uwad_optin where optin_customer=@p0 and optin_business=1", customer))
         Assert.Equal("Yes", Db.Value("select optin_txt from uwad_optin where optin_customer=@p0 and optin_business=1", customer))
         Assert.Equal(1L, Db.Value("select count(*) from uwad_optin"))
+        Dim fresh As String = Db.Card(name:="First Opt-in")
+        Run(Sub()
+                Dim f As advertising = Form1.MdiChildren.OfType(Of advertising)().Last()
+                Ctl(Of TextBox)(f, "TextBox1").Text = fresh
+                Ctl(Of CheckBox)(f, "CheckBox1").Checked = True
+                Ctl(Of Button)(f, "Button1").PerformClick()
+            End Sub)
+        Assert.Equal(1L, Db.Value("select count(*) from uwad_optin join uwad_customer on customer_id=optin_customer where customer_card=@p0 and optin_email='Yes' and date(optin_date)=curdate()", fresh))
     End Sub
 End Class

@@ -243,6 +243,13 @@ Public Module User
         GetType(Control).GetMethod("OnLeave", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(box, New Object() {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Types the card's track into the hidden swipe box a key at a time, as the card reader does.</summary>
+    Public Sub Swipe(ByVal box As TextBox, ByVal card As String)
+        For Each key As Char In ";" & card & "=2512?"
+            box.SelectedText = key
+        Next
+    End Sub
+
     ''' <summary>The messages the local SMTP server has received that contain the text.</summary>
     Public Function Mail(ByVal text As String) As List(Of String)
         Dim found As New List(Of String)

@@ -76,6 +76,7 @@ Public Class OfferTests
 
     <Fact>
     Public Sub Manage_offers_shows_the_status_updates_uploads_and_deletes()
+        Db.Exec("delete from uwad_offers")
         Dim id As Long = offer("Managed offer", "REACT")
         Dim file As String = picture()
         Run(Sub()
@@ -94,6 +95,8 @@ Public Class OfferTests
                 Assert.Equal(IO.File.ReadAllBytes(file), uploaded(file))
                 grid.CurrentCell = New DataGridCell(row, 1)
                 Dialogs.Answer(DialogResult.Yes)
+                grid.ContextMenuStrip.Items("DeleteOfferToolStripMenuItem").PerformClick()
+                ' With no offer left there is no row to delete: nothing is asked.
                 grid.ContextMenuStrip.Items("DeleteOfferToolStripMenuItem").PerformClick()
             End Sub)
         Assert.Contains("Offer was removed successfully.", Dialogs.Last)

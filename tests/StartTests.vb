@@ -60,6 +60,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub Logout_and_login_refuse_wrong_and_empty_input()
+        Db.Exec("insert into uwad_users(user_name,user_password,user_business) values('resting',MD5('resting'),1)")
         Run(Sub()
                 log_in_again("admin", "wrong")
                 Assert.Contains("Invalid username or password", Dialogs.Last)
@@ -87,6 +88,7 @@ Public Class StartTests
                 Form1.Controls.OfType(Of MdiClient)().Single().Focus()
                 log_in_again("admin", "temp86admin")
             End Sub)
+        Assert.Null(Db.Value("select user_login from uwad_users where user_name='resting'"))
     End Sub
 
     <Fact>

@@ -53,6 +53,11 @@ Public Class SupportTests
                 tree.Nodes(0).Nodes(0).Checked = True
                 tree.Nodes(1).Nodes(0).Checked = True
                 Assert.Equal("17.5", Ctl(Of TextBox)(f, "TextBox1").Text)
+                Dialogs.Answer(Nothing, "not meant")
+                Ctl(Of Button)(f, "Button1").PerformClick()
+                Assert.Single(Dialogs.Seen.Where(Function(s) s.StartsWith("Paid:")))
+                Assert.True(tree.Enabled)
+                Dialogs.Clear()
                 Dialogs.Answer("cheque 1001")
                 Ctl(Of Button)(f, "Button1").PerformClick()
                 Assert.Equal({"2) 4.00"}, tree.Nodes.Cast(Of TreeNode).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)).Select(Function(n) n.Text).ToArray())

@@ -9,6 +9,11 @@ Namespace Microsoft.Office.Interop.Excel
         Public ReadOnly Property Workbooks As New Workbooks()
         Public Property Visible As Boolean
 
+        ''' <summary>No Excel process runs behind this stand-in: quitting drops its workbooks.</summary>
+        Public Sub Quit()
+            Workbooks.Last = Nothing
+        End Sub
+
         ''' <summary>The cells of the active sheet of the last workbook added or opened.</summary>
         Public ReadOnly Property Cells As Range
             Get
