@@ -27,11 +27,7 @@ Public Class transactions
     Public Shared Function make_trx_no() As Double
         ' The date and time, year first with fixed widths, in any culture: calls within one second
         ' return the same number.
-        Dim uniqueName As String = Date.Now.ToString("yyyyMMddHHmmss")
-        uniqueName = uniqueName.Replace("/", "")
-        uniqueName = uniqueName.Replace(":", "")
-        uniqueName = uniqueName.Replace(" ", "")
-        Return Val(uniqueName)
+        Return Val(Date.Now.ToString("yyyyMMddHHmmss"))
 
     End Function
 
