@@ -23,7 +23,7 @@ Public Class donors
                 Next
 
                 For Each nodez In TreeView1.Nodes
-                    AddMoreChildren(CType(nodez, TreeNode))
+                    AddMoreChildren(nodez)
                 Next
 
             End If
