@@ -39,9 +39,9 @@ Public Class newoffers
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If Not valid_offer() Then Exit Sub
         Try
-            Dim pp As String = ""
-            If TextBox3.Text.Length > 0 Then pp = "http://offers.example/images/" & GetFullName(TextBox3.Text)
-            If save_offer(pp) > 0 Then
+            Dim picture As String = ""
+            If TextBox3.Text.Length > 0 Then picture = "http://offers.example/images/" & GetFullName(TextBox3.Text)
+            If save_offer(picture) > 0 Then
                 If InStr(TextBox3.Text, "http://") = 0 Then webaccess.ftp_upload(TextBox3.Text, GetFullName(TextBox3.Text))
                 MessageBox.Show("The offer was saved successfully.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Me.DialogResult = Windows.Forms.DialogResult.OK
